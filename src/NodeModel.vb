@@ -114,14 +114,7 @@ Public Class NodeModel : Implements INotifyPropertyChanged
     ''' refresh.
     ''' </summary>
     Public Sub RaiseOnPropertyChanged(propertyName As String)
-        If Not PropertyChangedEvent Is Nothing Then
-            ' Copying the handler to a local keeps the invoke from seeing Nothing if the last
-            ' handler is removed after the check.
-            Dim currentEvent As PropertyChangedEventHandler = PropertyChangedEvent
-            If Not currentEvent Is Nothing Then
-                currentEvent.Invoke(Me, New PropertyChangedEventArgs(propertyName))
-            End If
-        End If
+        RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(propertyName))
     End Sub
 #End Region
 
